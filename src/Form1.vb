@@ -266,7 +266,7 @@ Public Class Form1
                 End Try
             Else
                 Dim phonbokpath, log As String
-                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Roaming\Microsoft\Network\Connections\Pbk\"
+                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Microsoft\Network\Connections\Pbk\"
                 If Directory.Exists(folderpath) Then
 
                 Else
