@@ -14,7 +14,7 @@ Public Class Form1
     Private connection As RasConnection
     Private connection1 As RasConnection
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If state = True Then
+        If state = True And e.CloseReason <> CloseReason.WindowsShutDown Then
             e.Cancel = True
             NF.BalloonTipText = "تم الاتصال بالسيرفر بنجاح لاستعادة البرنامج اضغط هنا"
             NF.ShowBalloonTip(50)
@@ -41,7 +41,10 @@ Public Class Form1
                 .FileName = System.Reflection.Assembly.GetEntryAssembly.Location().ToString()
                 .Verb = "runas"
             End With
-            proc = Process.Start(info)
+            Try
+                proc = Process.Start(info)
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
             End
         End If
         os = Environment.OSVersion()
@@ -473,6 +476,7 @@ Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        state = False
         For Each connection In RasConnection.GetActiveConnections()
             status = connection.GetConnectionStatus().ConnectionState
             If status = RasConnectionState.Connected Then

@@ -89,12 +89,18 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub StatusShowsTheConnection()
+    Public Sub StatusShowsTheConnectionAndItsDrop()
         Using form As New Form1()
             Connect(form)
             LetTimersTick()
             Assert.Equal("قطع الاتصال", form.Button1.Text)
             Assert.Equal("متصل بالسيرفر", form.Label3.Text)
+            ' The line drops: no active connection remains.
+            RasConnection.GetActiveConnections().Single().HangUp()
+            LetTimersTick()
+            Assert.Equal(" غير متصل بالسيرفر", form.Label3.Text)
+            form.Close()
+            Assert.True(form.IsDisposed)
         End Using
     End Sub
 
