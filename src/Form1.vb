@@ -6,7 +6,7 @@ Imports Sunisoft.IrisSkin
 
 Public Class Form1
     Private os As OperatingSystem
-    Private dailer As New DotRas.RasDialer
+    Private dialer As New DotRas.RasDialer
     Private state As Boolean = False
     Dim username As String = ""
     Dim password As String = ""
@@ -99,15 +99,15 @@ Public Class Form1
         Else
 
             If os.Platform = PlatformID.Win32NT Then
-                Dim phonbokpath, log As String
+                Dim phoneBookPath, sharedAccessPath As String
                 Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Microsoft\Network\Connections\Pbk\"
                 If Directory.Exists(folderpath) Then
 
                 Else
                     Directory.CreateDirectory(folderpath)
                 End If
-                phonbokpath = folderpath + "rasphone.pbk"
-                log = folderpath + "sharedaccess.ini"
+                phoneBookPath = folderpath + "rasphone.pbk"
+                sharedAccessPath = folderpath + "sharedaccess.ini"
                 Try
                     Dim txt() As String = {"[Options]", _
                                                 "Encoding=1", _
@@ -190,7 +190,7 @@ Public Class Form1
                                                 "PromoteAlternates=0", _
                                                 "TryNextAlternateOnFail=1"}
 
-                    Dim file As New StreamWriter(phonbokpath)
+                    Dim file As New StreamWriter(phoneBookPath)
                     For i As Integer = 0 To txt.Length - 1
                         file.WriteLine(txt(i))
                     Next
@@ -246,17 +246,17 @@ Public Class Form1
                              "InternalPort=80", _
                              "BuiltIn=1"}
 
-                    Dim file2 As New StreamWriter(log)
+                    Dim file2 As New StreamWriter(sharedAccessPath)
                     For i As Integer = 0 To txt2.Length - 1
                         file2.WriteLine(txt2(i))
                     Next
                     file2.Close()
-                    dailer.DialAsyncCancel()
-                    dailer.EntryName = "Options"
-                    dailer.PhoneBookPath = RasPhoneBook.GetPhoneBookPath(RasPhoneBookType.AllUsers)
-                    dailer.Credentials = New System.Net.NetworkCredential(TextBox1.Text, TextBox2.Text)
+                    dialer.DialAsyncCancel()
+                    dialer.EntryName = "Options"
+                    dialer.PhoneBookPath = RasPhoneBook.GetPhoneBookPath(RasPhoneBookType.AllUsers)
+                    dialer.Credentials = New System.Net.NetworkCredential(TextBox1.Text, TextBox2.Text)
 
-                    dailer.Dial()
+                    dialer.Dial()
 
                     state = True
 
@@ -268,7 +268,7 @@ Public Class Form1
                     state = False
                 End Try
             Else
-                Dim phonbokpath, log As String
+                Dim phoneBookPath, sharedAccessPath As String
                 Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Microsoft\Network\Connections\Pbk\"
                 If Directory.Exists(folderpath) Then
 
@@ -276,8 +276,8 @@ Public Class Form1
                     Directory.CreateDirectory(folderpath)
 
                 End If
-                phonbokpath = folderpath + "rasphone.pbk"
-                log = folderpath + "sharedaccess.ini"
+                phoneBookPath = folderpath + "rasphone.pbk"
+                sharedAccessPath = folderpath + "sharedaccess.ini"
                 Try
                     Dim txt() As String = {"[Options]", _
                                                 "Encoding=1", _
@@ -360,7 +360,7 @@ Public Class Form1
                                                 "PromoteAlternates=0", _
                                                 "TryNextAlternateOnFail=1"}
 
-                    Dim file As New StreamWriter(phonbokpath)
+                    Dim file As New StreamWriter(phoneBookPath)
                     For i As Integer = 0 To txt.Length - 1
                         file.WriteLine(txt(i))
                     Next
@@ -416,18 +416,18 @@ Public Class Form1
                              "InternalPort=80", _
                              "BuiltIn=1"}
 
-                    Dim file2 As New StreamWriter(log)
+                    Dim file2 As New StreamWriter(sharedAccessPath)
                     For i As Integer = 0 To txt2.Length - 1
                         file2.WriteLine(txt2(i))
                     Next
                     file2.Close()
 
-                    dailer.DialAsyncCancel()
-                    dailer.EntryName = "Options"
-                    dailer.PhoneBookPath = RasPhoneBook.GetPhoneBookPath(RasPhoneBookType.AllUsers)
-                    dailer.Credentials = New System.Net.NetworkCredential(TextBox1.Text, TextBox2.Text)
+                    dialer.DialAsyncCancel()
+                    dialer.EntryName = "Options"
+                    dialer.PhoneBookPath = RasPhoneBook.GetPhoneBookPath(RasPhoneBookType.AllUsers)
+                    dialer.Credentials = New System.Net.NetworkCredential(TextBox1.Text, TextBox2.Text)
 
-                    dailer.Dial()
+                    dialer.Dial()
 
                     state = True
 
