@@ -29,20 +29,19 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim IsAdmin = WindowsIdentity.GetCurrent()
-        Dim principal = New WindowsPrincipal(CType(IsAdmin, WindowsIdentity))
+        Dim identity = WindowsIdentity.GetCurrent()
+        Dim principal = New WindowsPrincipal(identity)
         If principal.IsInRole(WindowsBuiltInRole.Administrator) Then
 
         Else
             Dim info As New ProcessStartInfo
-            Dim proc As New Process
             With info
                 .UseShellExecute = True
-                .FileName = System.Reflection.Assembly.GetEntryAssembly.Location().ToString()
+                .FileName = System.Reflection.Assembly.GetEntryAssembly.Location()
                 .Verb = "runas"
             End With
             Try
-                proc = Process.Start(info)
+                Process.Start(info)
             Catch ex As System.ComponentModel.Win32Exception
             End Try
             End
@@ -51,7 +50,7 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists("C:\info.000") Then
             Dim file As New StreamReader("C:\info.000")
             Dim info(3) As String
-            For i As Object = 0 To 2
+            For i As Integer = 0 To 2
                 info(i) = file.ReadLine()
             Next
             file.Close()
@@ -78,13 +77,13 @@ Public Class Form1
         End If
         Dim wshShell As New IWshRuntimeLibrary.WshShellClass
         Dim MyShortcut As IWshRuntimeLibrary.WshShortcut
-        MyShortcut = wshShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Startup).ToString + "\asi.lnk")
-        MyShortcut.TargetPath = System.Reflection.Assembly.GetEntryAssembly.Location().ToString()
+        MyShortcut = wshShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Startup) + "\asi.lnk")
+        MyShortcut.TargetPath = System.Reflection.Assembly.GetEntryAssembly.Location()
         MyShortcut.Save()
         MyShortcut = Nothing
 
-        MyShortcut = wshShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Desktop).ToString + "\OptionsConnection.lnk")
-        MyShortcut.TargetPath = System.Reflection.Assembly.GetEntryAssembly.Location().ToString()
+        MyShortcut = wshShell.CreateShortcut(Environment.GetFolderPath(Environment.SpecialFolder.Desktop) + "\OptionsConnection.lnk")
+        MyShortcut.TargetPath = System.Reflection.Assembly.GetEntryAssembly.Location()
         MyShortcut.Save()
     End Sub
 
@@ -100,7 +99,7 @@ Public Class Form1
 
             If os.Platform = PlatformID.Win32NT Then
                 Dim phoneBookPath, sharedAccessPath As String
-                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Microsoft\Network\Connections\Pbk\"
+                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\Microsoft\Network\Connections\Pbk\"
                 If Directory.Exists(folderpath) Then
 
                 Else
@@ -269,7 +268,7 @@ Public Class Form1
                 End Try
             Else
                 Dim phoneBookPath, sharedAccessPath As String
-                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData).ToString() + "\Microsoft\Network\Connections\Pbk\"
+                Dim folderpath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\Microsoft\Network\Connections\Pbk\"
                 If Directory.Exists(folderpath) Then
 
                 Else
